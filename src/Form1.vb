@@ -197,7 +197,7 @@ Public Class frmMain
                     ' Converting Hrs to text and keeping everything up to the "." drops the
                     ' fraction. For example, 5400 s / 3600 = 1.5 becomes "1." and then 1, leaving
                     ' 1800 s for the minutes.
-                    Hrs = Mid(Hrs, 1, InStr(Hrs, ".", CompareMethod.Text))
+                    Hrs = Mid(Hrs, 1, InStr(CStr(Hrs), ".", CompareMethod.Text))
                 Else : Hrs = 0
                 End If
                 myremain = myremain - (Hrs * 3600)
@@ -205,7 +205,7 @@ Public Class frmMain
                 Mins = myremain / 60
                 ' Same truncation as for the hours. For example, 1830 s / 60 = 30.5 becomes 30,
                 ' and Secs is the remaining 30 s.
-                Mins = Mid(Mins, 1, InStr(Mins, ".", CompareMethod.Text))
+                Mins = Mid(Mins, 1, InStr(CStr(Mins), ".", CompareMethod.Text))
                 myremain = myremain - (Mins * 60)
                 Secs = myremain
                 Me.lblDisp.Text = Format(Hrs, "00") & ":" & Format(Mins, "00") & ":" & Format(Secs, "00.00")
@@ -235,10 +235,10 @@ Public Class frmMain
                     ' The remaining time is myTicks minus the elapsed seconds.
                     myremain = myTicks - (myWatch.Elapsed.Ticks / 10000000) ' convert ticks to seconds
                     Hrs = myremain / 3600
-                    Hrs = Mid(Hrs, 1, InStr(Hrs, ".", CompareMethod.Text))
+                    Hrs = Mid(Hrs, 1, InStr(CStr(Hrs), ".", CompareMethod.Text))
                     myremain = myremain - (Hrs * 3600)
                     Mins = myremain / 60
-                    Mins = Mid(Mins, 1, InStr(Mins, ".", CompareMethod.Text))
+                    Mins = Mid(Mins, 1, InStr(CStr(Mins), ".", CompareMethod.Text))
                     myremain = myremain - (Mins * 60)
                     Secs = myremain
 
