@@ -47,6 +47,14 @@ Public Class TimerTests
         Return until()
     End Function
 
+    ' Sets the direction and a start time of a few seconds through the Information dialog.
+    Private Sub SetStartTime(ByVal countDown As Boolean, ByVal seconds As Integer)
+        Down = countDown
+        RaiseClick(Main.btnInfo)
+        Info.numHrs.Value = 0 : Info.numMins.Value = 0 : Info.numSecs.Value = seconds
+        Info.OK_Button.PerformClick()
+    End Sub
+
     Private Function Shown() As TimeSpan
         Return TimeSpan.Parse(Main.lblDisp.Text)
     End Function
@@ -172,10 +180,7 @@ Public Class TimerTests
 
     <Fact>
     Public Sub CountDownPausesResumesAndStopsAtZero()
-        Down = True
-        RaiseClick(Main.btnInfo)
-        Info.numHrs.Value = 0 : Info.numMins.Value = 0 : Info.numSecs.Value = 3
-        Info.OK_Button.PerformClick()
+        SetStartTime(True, 3)
 
         RaiseClick(Main.btnStart)
         Assert.Equal({"Stop", "False"}, {Main.btnStart.Text, CStr(Main.btnInfo.Enabled)})
@@ -197,10 +202,7 @@ Public Class TimerTests
 
     <Fact>
     Public Sub CountUpStopsAtTheSetTime()
-        Down = False
-        RaiseClick(Main.btnInfo)
-        Info.numHrs.Value = 0 : Info.numMins.Value = 0 : Info.numSecs.Value = 1
-        Info.OK_Button.PerformClick()
+        SetStartTime(False, 1)
         Assert.Equal("00:00:00.00", Main.lblDisp.Text)
 
         RaiseClick(Main.btnStart)
