@@ -194,10 +194,9 @@ Public Class frmMain
                 ' Anything under 0.01 h (36 s) is set straight to 0 hours, so short times skip the
                 ' truncation.
                 If Hrs > 0.01 Then
-                    ' Converting Hrs to text and keeping everything up to the "." drops the
-                    ' fraction. For example, 5400 s / 3600 = 1.5 becomes "1." and then 1, leaving
+                    ' Fix drops the fraction. For example, 5400 s / 3600 = 1.5 becomes 1, leaving
                     ' 1800 s for the minutes.
-                    Hrs = Mid(Hrs, 1, InStr(CStr(Hrs), ".", CompareMethod.Text))
+                    Hrs = Fix(Hrs)
                 Else : Hrs = 0
                 End If
                 myremain = myremain - (Hrs * 3600)
@@ -205,10 +204,10 @@ Public Class frmMain
                 Mins = myremain / 60
                 ' Same truncation as for the hours. For example, 1830 s / 60 = 30.5 becomes 30,
                 ' and Secs is the remaining 30 s.
-                Mins = Mid(Mins, 1, InStr(CStr(Mins), ".", CompareMethod.Text))
+                Mins = Fix(Mins)
                 myremain = myremain - (Mins * 60)
                 Secs = myremain
-                Me.lblDisp.Text = Format(Hrs, "00") & ":" & Format(Mins, "00") & ":" & Format(Secs, "00.00")
+                Me.lblDisp.Text = Format(Hrs, "00") & ":" & Format(Mins, "00") & ":" & Format(Int(Secs * 100) / 100, "00.00")
             End If
 
 
@@ -235,10 +234,10 @@ Public Class frmMain
                     ' The remaining time is myTicks minus the elapsed seconds.
                     myremain = myTicks - (myWatch.Elapsed.Ticks / 10000000) ' convert ticks to seconds
                     Hrs = myremain / 3600
-                    Hrs = Mid(Hrs, 1, InStr(CStr(Hrs), ".", CompareMethod.Text))
+                    Hrs = Fix(Hrs)
                     myremain = myremain - (Hrs * 3600)
                     Mins = myremain / 60
-                    Mins = Mid(Mins, 1, InStr(CStr(Mins), ".", CompareMethod.Text))
+                    Mins = Fix(Mins)
                     myremain = myremain - (Mins * 60)
                     Secs = myremain
 
@@ -246,7 +245,7 @@ Public Class frmMain
                     If Secs <= 0 Then
                         Exit Sub
                     Else
-                        Me.lblDisp.Text = Format(Hrs, "00") & ":" & Format(Mins, "00") & ":" & Format(Secs, "00.00")
+                        Me.lblDisp.Text = Format(Hrs, "00") & ":" & Format(Mins, "00") & ":" & Format(Int(Secs * 100) / 100, "00.00")
                     End If
 
                 End If

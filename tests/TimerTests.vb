@@ -6,6 +6,19 @@ Imports System.Reflection
 ''' so these run one at a time (xunit.runner.json).
 ''' </summary>
 Public Class TimerTests
+    Implements IDisposable
+
+    ' The count-up and count-down tests run where the decimal separator is a comma; each test ends
+    ' in the culture it began with.
+    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
+    Private Sub UseCommaForDecimals()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+    End Sub
 
     Private ReadOnly Property Main As frmMain
         Get
@@ -180,6 +193,7 @@ Public Class TimerTests
 
     <Fact>
     Public Sub CountDownPausesResumesAndStopsAtZero()
+        UseCommaForDecimals()
         SetStartTime(True, 3)
 
         RaiseClick(Main.btnStart)
@@ -198,10 +212,20 @@ Public Class TimerTests
 
         Assert.True(Pump(Function() Main.btnStart.Text = "Start", 5000))
         Assert.Equal({"00:00:00.00", "True"}, {Main.lblDisp.Text, CStr(Main.btnInfo.Enabled)})
+
+        ' Hundredths are cut, not rounded, so 119.997 s left never shows as 1 min 60 s; the watch
+        ' stands still here.
+        SetStartTime(True, 0)
+        myTicks = 119.997
+        Main.Timer1.Enabled = True
+        Pump(Function() Main.lblDisp.Text <> "00:00:00,00", 1000)
+        Main.Timer1.Enabled = False
+        Assert.Equal("00:01:59,99", Main.lblDisp.Text)
     End Sub
 
     <Fact>
     Public Sub CountUpStopsAtTheSetTime()
+        UseCommaForDecimals()
         SetStartTime(False, 1)
         Assert.Equal("00:00:00.00", Main.lblDisp.Text)
 
