@@ -30,8 +30,8 @@ Public Class frmMain
             strWriter = New System.IO.StreamWriter(My.Application.Info.DirectoryPath & "\settings.ini")
         Catch ex As Exception
             'Assume no write permission to Application path.  Switch to
-            'C:\Program Files\Timer
-            strWriter = New System.IO.StreamWriter("C:\Program Files\Timer\settings.ini")
+            'the user's application data folder
+            strWriter = New System.IO.StreamWriter(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\settings.ini")
         End Try
         ' The reader in frmMain_Load depends on this exact line order. It ignores the key before
         ' "~". Enum GetHashCode gives the enum's integer value, which is read back by implicit
@@ -79,8 +79,8 @@ Public Class frmMain
             Try
                 strReader = New System.IO.StreamReader(My.Application.Info.DirectoryPath & "\settings.ini")
             Catch exOpen As Exception
-                'Fall back to C:\Program Files\Timer
-                strReader = New System.IO.StreamReader("C:\Program Files\Timer\settings.ini")
+                'Fall back to the user's application data folder
+                strReader = New System.IO.StreamReader(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\settings.ini")
             End Try
             Dim strLine As String
 

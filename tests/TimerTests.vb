@@ -72,12 +72,12 @@ Public Class TimerTests
         Return TimeSpan.Parse(Main.lblDisp.Text)
     End Function
 
-    ' Starts a new main form, as the program does, with the given settings.ini (none for Nothing),
-    ' closes the disclaimer with its OK button and returns the caption it had then and the file
-    ' saved on close.
-    Private Function Start(ByVal settings As String, ByRef caption As String) As String()
+    ' Starts a new main form, as the program does, with the given settings.ini (none for Nothing)
+    ' beside the exe or at path, closes the disclaimer with its OK button and returns the caption it
+    ' had then and the file saved on close.
+    Private Function Start(ByVal settings As String, ByRef caption As String, Optional ByVal path As String = Nothing) As String()
         Main.Dispose()
-        Dim path = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "settings.ini")
+        If path Is Nothing Then path = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "settings.ini")
         If settings Is Nothing Then File.Delete(path) Else File.WriteAllText(path, settings)
         Dim disclaimer As Form = Nothing, shownCaption As String = Nothing
         Dim form = Main
@@ -113,6 +113,19 @@ Public Class TimerTests
         Dim lines = Start(String.Join(vbCrLf, settings), caption)
         Assert.Equal("Title~" & caption, lines(7))
         Assert.NotEqual("", caption)
+
+        ' Where settings.ini beside the exe can't be written (a folder takes its name), the settings
+        ' are read from and saved in the user's application data folder.
+        Dim beside = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "settings.ini")
+        Dim userFile = IO.Path.Combine(FileIO.SpecialDirectories.CurrentUserApplicationData, "settings.ini")
+        File.Delete(beside) : Directory.CreateDirectory(beside)
+        Try
+            settings(7) = "Title~Tea Timer"
+            Assert.Equal(settings, Start(String.Join(vbCrLf, settings), caption, userFile))
+            Assert.Equal("Tea Timer", caption)
+        Finally
+            Directory.Delete(beside) : File.Delete(userFile)
+        End Try
     End Sub
 
     <Fact>
