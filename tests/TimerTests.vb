@@ -144,7 +144,10 @@ Public Class TimerTests
         Assert.Equal(0, Hrs)
         Assert.Equal(before, Main.lblDisp.Text)
 
+        ' Seconds are shown rounded, so 1 min 59.6 s shows as 0:2:0.
+        Mins = 1 : Secs = 59.6
         RaiseClick(Main.btnInfo)
+        Assert.Equal({0D, 2D, 0D}, {Info.numHrs.Value, Info.numMins.Value, Info.numSecs.Value})
         Info.numHrs.Value = 1 : Info.numMins.Value = 2 : Info.numSecs.Value = 3
         Info.OK_Button.PerformClick()
         Assert.Equal(3723, myTicks)
