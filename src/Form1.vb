@@ -63,6 +63,7 @@ Public Class frmMain
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Down = True
 
+        Dim strReader As System.IO.StreamReader = Nothing
         ' Any failure while opening or parsing keeps the designer font and colours. InstalDate
         ' then keeps its default, the earliest Date, which is before Now.
         Try
@@ -73,9 +74,9 @@ Public Class frmMain
             Dim Style As FontStyle
             Dim GraphicsUnit As GraphicsUnit
             Dim CharSet As Byte
+            Dim Argb As Integer
 
             'Read settings from settings.ini if present. Otherwise, keep defaults
-            Dim strReader As System.IO.StreamReader
             Try
                 strReader = New System.IO.StreamReader(My.Application.Info.DirectoryPath & "\settings.ini")
             Catch exOpen As Exception
@@ -109,6 +110,8 @@ Public Class frmMain
             'Read forground color from line 6
             strLine = strReader.ReadLine()
             ForeColor = Color.FromName(Mid(strLine, InStr(strLine, "~", CompareMethod.Text) + 1))
+            ' A colour without a name is saved under its hexadecimal ARGB value.
+            If Not ForeColor.IsKnownColor AndAlso Integer.TryParse(ForeColor.Name, Globalization.NumberStyles.HexNumber, Nothing, Argb) Then ForeColor = Color.FromArgb(Argb)
 
             'Read background color from line 7
             strLine = strReader.ReadLine()
@@ -136,7 +139,8 @@ Public Class frmMain
 
         Catch ex As Exception
             'Assume default exists.
-            'Take no action
+            'Close the file if it was opened
+            If strReader IsNot Nothing Then strReader.Close()
         End Try
         ' Fits the form around the auto-sized label, with 80 extra pixels of height for the
         ' buttons.

@@ -64,8 +64,12 @@ Public Class diaInfo
 
     Private Sub btnTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTitle.Click
 
-        frmMain.Text = InputBox("Enter Timer Title")
-        mTitle = frmMain.Text
+        Dim strTitle As String = InputBox("Enter Timer Title")
+        ' Cancel, or an empty box, keeps the current title.
+        If strTitle <> "" Then
+            frmMain.Text = strTitle
+            mTitle = frmMain.Text
+        End If
 
     End Sub
     
