@@ -100,9 +100,10 @@ Public Class diaInfo
         ' Values must lie within each control's range (hours 0 to 99, minutes and seconds 0 to 59)
         ' or the assignment throws. Seconds are rounded to whole ones, so 59.5 s or more carries
         ' into the minutes, and 60 minutes into the hours.
-        numSecs.Value = Format(Secs, "00") Mod 60
-        numMins.Value = (Mins + Format(Secs, "00") \ 60) Mod 60
-        numHrs.Value = Hrs + (Mins + Format(Secs, "00") \ 60) \ 60
+        Dim WholeSecs As Long = Mins * 60 + CLng(Format(Secs, "00"))
+        numSecs.Value = WholeSecs Mod 60
+        numMins.Value = WholeSecs \ 60 Mod 60
+        numHrs.Value = Hrs + WholeSecs \ 3600
 
 
     End Sub
