@@ -32,6 +32,12 @@ Public Class TimerTests
         End Get
     End Property
 
+    Private ReadOnly Property BesideExe As String
+        Get
+            Return IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "settings.ini")
+        End Get
+    End Property
+
     ' Mono does not click a button whose form is not shown, so frmMain's Click is raised directly.
     Private Sub RaiseClick(ByVal target As Control)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty})
@@ -77,7 +83,7 @@ Public Class TimerTests
     ' had then and the file saved on close.
     Private Function Start(ByVal settings As String, ByRef caption As String, Optional ByVal path As String = Nothing) As String()
         Main.Dispose()
-        If path Is Nothing Then path = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "settings.ini")
+        If path Is Nothing Then path = BesideExe
         If settings Is Nothing Then File.Delete(path) Else File.WriteAllText(path, settings)
         Dim disclaimer As Form = Nothing, shownCaption As String = Nothing
         Dim form = Main
@@ -116,15 +122,14 @@ Public Class TimerTests
 
         ' Where settings.ini beside the exe can't be written (a folder takes its name), the settings
         ' are read from and saved in the user's application data folder.
-        Dim beside = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMain).Assembly.Location), "settings.ini")
         Dim userFile = IO.Path.Combine(FileIO.SpecialDirectories.CurrentUserApplicationData, "settings.ini")
-        File.Delete(beside) : Directory.CreateDirectory(beside)
+        File.Delete(BesideExe) : Directory.CreateDirectory(BesideExe)
         Try
             settings(7) = "Title~Tea Timer"
             Assert.Equal(settings, Start(String.Join(vbCrLf, settings), caption, userFile))
             Assert.Equal("Tea Timer", caption)
         Finally
-            Directory.Delete(beside) : File.Delete(userFile)
+            Directory.Delete(BesideExe) : File.Delete(userFile)
         End Try
     End Sub
 
