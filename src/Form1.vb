@@ -162,10 +162,6 @@ Public Class frmMain
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim nTrue As New Boolean
-
-        nTrue = True
-
         If Down = False Then
 
             'Display count up timer
