@@ -165,7 +165,7 @@ Public Class frmMain
         If Down = False Then
 
             'Display count up timer
-            If myWatch.Elapsed.Ticks / 10000000 >= myTicks Then
+            If myWatch.Elapsed.Ticks / TimeSpan.TicksPerSecond >= myTicks Then
                 Me.btnStart.Text = "Start"
                 Me.Timer1.Enabled = False
                 Me.btnInfo.Enabled = True
@@ -188,8 +188,7 @@ Public Class frmMain
                 myWatch.Reset()
                 Exit Sub
             Else
-                ' A Stopwatch tick is 100 ns, so 10,000,000 ticks make one second.
-                myremain = myWatch.Elapsed.Ticks / 10000000 ' convert ticks to seconds
+                myremain = myWatch.Elapsed.Ticks / TimeSpan.TicksPerSecond ' convert ticks to seconds
                 Hrs = myremain / 3600
                 ' Anything under 0.01 h (36 s) is set straight to 0 hours, so short times skip the
                 ' truncation.
@@ -232,7 +231,7 @@ Public Class frmMain
                     Exit Sub
                 Else
                     ' The remaining time is myTicks minus the elapsed seconds.
-                    myremain = myTicks - (myWatch.Elapsed.Ticks / 10000000) ' convert ticks to seconds
+                    myremain = myTicks - (myWatch.Elapsed.Ticks / TimeSpan.TicksPerSecond) ' convert ticks to seconds
                     Hrs = myremain / 3600
                     Hrs = Fix(Hrs)
                     myremain = myremain - (Hrs * 3600)
