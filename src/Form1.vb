@@ -7,7 +7,7 @@ Module mdlVaribles
     Public mTitle As String
     Public myWatch As New System.Diagnostics.Stopwatch
     Public myTime As Date
-    Public myTicks As Double
+    Public mySetSecs As Double
     ''' <summary>
     ''' Shared by the count-up and countdown paths and carried over between ticks.
     ''' </summary>
@@ -165,7 +165,7 @@ Public Class frmMain
         If Down = False Then
 
             'Display count up timer
-            If myWatch.Elapsed.Ticks / TimeSpan.TicksPerSecond >= myTicks Then
+            If myWatch.Elapsed.Ticks / TimeSpan.TicksPerSecond >= mySetSecs Then
                 Me.btnStart.Text = "Start"
                 Me.Timer1.Enabled = False
                 Me.btnInfo.Enabled = True
@@ -230,8 +230,8 @@ Public Class frmMain
                     myWatch.Reset()
                     Exit Sub
                 Else
-                    ' The remaining time is myTicks minus the elapsed seconds.
-                    myremain = myTicks - (myWatch.Elapsed.Ticks / TimeSpan.TicksPerSecond) ' convert ticks to seconds
+                    ' The remaining time is the set time minus the elapsed seconds.
+                    myremain = mySetSecs - (myWatch.Elapsed.Ticks / TimeSpan.TicksPerSecond) ' convert ticks to seconds
                     Hrs = myremain / 3600
                     Hrs = Fix(Hrs)
                     myremain = myremain - (Hrs * 3600)

@@ -15,7 +15,7 @@ Public Class diaInfo
 
         myWatch.Reset()
         ' Start time in whole seconds, e.g. 1:02:03 gives 3600 + 120 + 3 = 3723.
-        myTicks = Hrs * 3600 + Mins * 60 + Secs
+        mySetSecs = Hrs * 3600 + Mins * 60 + Secs
         If Down = True Then
             ' Counting down shows the start time with hundredths, so 5 seconds shows as 05.00.
             frmMain.lblDisp.Text = Format(Hrs, "00") & ":" & _

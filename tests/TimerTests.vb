@@ -155,7 +155,7 @@ Public Class TimerTests
         Assert.Equal({0D, 2D, 0D}, {Info.numHrs.Value, Info.numMins.Value, Info.numSecs.Value})
         Info.numHrs.Value = 1 : Info.numMins.Value = 2 : Info.numSecs.Value = 3
         Info.OK_Button.PerformClick()
-        Assert.Equal(3723, myTicks)
+        Assert.Equal(3723, mySetSecs)
         Assert.Equal("01:02:03.00", Main.lblDisp.Text)
 
         Down = False
@@ -237,7 +237,7 @@ Public Class TimerTests
         ' Hundredths are cut, not rounded, so 119.997 s left never shows as 1 min 60 s; the watch
         ' stands still here.
         SetStartTime(True, 0)
-        myTicks = 119.997
+        mySetSecs = 119.997
         Main.Timer1.Enabled = True
         Pump(Function() Main.lblDisp.Text <> "00:00:00,00", 1000)
         Main.Timer1.Enabled = False
