@@ -38,7 +38,7 @@ Public Class frmMain
         ' conversion.
         With strWriter
             'Write Font name to line 1
-            .WriteLine("Font~" & lblDisp.Font.Name.ToString)
+            .WriteLine("Font~" & lblDisp.Font.Name)
             'Write Font size to line 2
             .WriteLine("Size~" & lblDisp.Font.Size.ToString)
             'Write Font style to line 3
@@ -48,7 +48,7 @@ Public Class frmMain
             'Write Character set to line 5
             .WriteLine("gdiChrSet~" & lblDisp.Font.GdiCharSet.GetHashCode.ToString)
             'Write Foreground Color to line 6
-            .WriteLine("ForeColor~" & lblDisp.ForeColor.Name.ToString)
+            .WriteLine("ForeColor~" & lblDisp.ForeColor.Name)
             'Write Background Color to line 7
             .WriteLine("BackColor~" & lblDisp.BackColor.ToArgb.ToString)
             'Write Timer Title to line 8
