@@ -2,8 +2,8 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' One test for each job of the timer, through its default forms. Windows Forms state is shared,
-''' so these run one at a time (xunit.runner.json).
+''' One test for each thing the timer does, through its default forms. Windows Forms state is
+''' shared, so these run one at a time (xunit.runner.json).
 ''' </summary>
 Public Class TimerTests
     Implements IDisposable
